@@ -1,0 +1,17 @@
+Option Strict On
+Option Explicit On
+Imports System.Runtime.InteropServices
+
+''' <summary>
+''' This interface has its own Guid but shares DispIds 1 to 4 with the other design-code interfaces.
+''' </summary>
+<Guid("C89877B1-DC13-4BB0-B45D-8C47DE93A35C")> _
+Public Interface cDCoMexican_RCDF_2017
+    <DispId(1)> Function GetOverwrite(ByVal Name As String, ByVal Item As Integer, ByRef Value As Double, ByRef ProgDet As Boolean) As Integer
+    ''' <summary>
+    ''' Preferences are addressed by Item alone, with no object Name.
+    ''' </summary>
+    <DispId(2)> Function GetPreference(ByVal Item As Integer, ByRef Value As Double) As Integer
+    <DispId(3)> Function SetOverwrite(ByVal Name As String, ByVal Item As Integer, ByVal Value As Double, Optional ByVal ItemType As eItemType = eItemType.Objects) As Integer
+    <DispId(4)> Function SetPreference(ByVal Item As Integer, ByVal Value As Double) As Integer
+End Interface

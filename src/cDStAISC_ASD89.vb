@@ -1,0 +1,17 @@
+Option Strict On
+Option Explicit On
+Imports System.Runtime.InteropServices
+
+''' <summary>
+''' This interface has its own Guid but shares DispIds 1 to 4 with the other design-code interfaces.
+''' </summary>
+<Guid("BDACC527-751A-4885-B847-6C8CE840C321")> _
+Public Interface cDStAISC_ASD89
+	<DispId(1)> Function GetOverwrite(ByVal Name As String, ByVal Item As Integer, ByRef Value As Double, ByRef ProgDet As Boolean) As Integer
+	<DispId(2)> Function GetPreference(ByVal Item As Integer, ByRef Value As Double) As Integer
+	''' <summary>
+	''' ItemType defaults to Objects when omitted.
+	''' </summary>
+	<DispId(3)> Function SetOverwrite(ByVal Name As String, ByVal Item As Integer, ByVal Value As Double, Optional ByVal ItemType As eItemType = eItemType.Objects) As Integer
+	<DispId(4)> Function SetPreference(ByVal Item As Integer, ByVal Value As Double) As Integer
+End Interface

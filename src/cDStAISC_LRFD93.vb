@@ -1,0 +1,18 @@
+Option Strict On
+Option Explicit On
+Imports System.Runtime.InteropServices
+
+<Guid("69EFB971-1564-41FF-9F17-212019CFB86F")> _
+Public Interface cDStAISC_LRFD93
+	''' <summary>
+	''' Value and ProgDet come back ByRef; pass variables, since an expression gets a temporary and
+	''' loses the result.
+	''' </summary>
+	<DispId(1)> Function GetOverwrite(ByVal Name As String, ByVal Item As Integer, ByRef Value As Double, ByRef ProgDet As Boolean) As Integer
+	<DispId(2)> Function GetPreference(ByVal Item As Integer, ByRef Value As Double) As Integer
+	''' <summary>
+	''' ItemType defaults to Objects when omitted.
+	''' </summary>
+	<DispId(3)> Function SetOverwrite(ByVal Name As String, ByVal Item As Integer, ByVal Value As Double, Optional ByVal ItemType As eItemType = eItemType.Objects) As Integer
+	<DispId(4)> Function SetPreference(ByVal Item As Integer, ByVal Value As Double) As Integer
+End Interface
