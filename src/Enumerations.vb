@@ -267,7 +267,7 @@ Public Enum eBridgeResponseDesignRating
     <DispId(29)> S11_Longitudinal_Slab_Bot_Envelope = 28
 
     <DispId(30)> S11_Longitudinal_Beam_Bot_Left = 29
-    <DispId(31)> S11_Longitudinal_Beam_Bot_Center = 39
+    <DispId(31)> S11_Longitudinal_Beam_Bot_Center = 30
     <DispId(32)> S11_Longitudinal_Beam_Bot_Right = 31
     <DispId(33)> S11_Longitudinal_Beam_Bot_Envelope = 32
 
