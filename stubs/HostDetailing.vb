@@ -153,14 +153,17 @@ Public Class HostDetailing
         Return 0
     End Function
 
-    Private Function GuidData(ByVal d As DetailedBars, ByVal SimilarFirstUniqueID As String) As String()()
-        Dim data As String()() = Nothing
-        If d IsNot Nothing AndAlso SimilarFirstUniqueID IsNot Nothing Then d.GuidData.TryGetValue(SimilarFirstUniqueID, data)
-        Return data
+    ''' <summary>
+    ''' The bar GUIDs that the beam line or column stack with this ID holds under the similar
+    ''' object's first unique name.
+    ''' </summary>
+    Private Function GuidData(Of T As DetailedBars)(ByVal items As List(Of T), ByVal ID As String, ByVal SimilarFirstUniqueID As String) As String()()
+        If SimilarFirstUniqueID Is Nothing Then Return Nothing
+        Return Held(items, Function(d) d.ID = ID AndAlso d.GuidData.ContainsKey(SimilarFirstUniqueID))?.GuidData(SimilarFirstUniqueID)
     End Function
 
     Public Function GetDetailedBeamLineGuidData(ByVal BeamLineID As String, ByVal SimilarFirstBeamUniqueID As String, ByRef LongitudinalABars() As String, ByRef LongitudinalBBars() As String, ByRef LongitudinalCBars() As String, ByRef LongitudinalDBars() As String, ByRef LongitudinalEBars() As String, ByRef LongitudinalFBars() As String, ByRef LongitudinalGBars() As String, ByRef LongitudinalHBars() As String, ByRef ZoneATies() As String, ByRef ZoneBTies() As String, ByRef ZoneCTies() As String) As Integer Implements cDetailing.GetDetailedBeamLineGuidData
-        Dim data = GuidData(BeamLine(BeamLineID), SimilarFirstBeamUniqueID)
+        Dim data = GuidData(BeamLines, BeamLineID, SimilarFirstBeamUniqueID)
         If data Is Nothing Then Return 1
         LongitudinalABars = data(0)
         LongitudinalBBars = data(1)
@@ -220,7 +223,7 @@ Public Class HostDetailing
     End Function
 
     Public Function GetDetailedColumnStackGuidData(ByVal ColumnStackID As String, ByVal SimilarFirstColumnUniqueID As String, ByRef LongitudinalBars() As String, ByRef TiesA() As String, ByRef TiesB() As String, ByRef TiesC() As String) As Integer Implements cDetailing.GetDetailedColumnStackGuidData
-        Dim data = GuidData(ColumnStack(ColumnStackID), SimilarFirstColumnUniqueID)
+        Dim data = GuidData(ColumnStacks, ColumnStackID, SimilarFirstColumnUniqueID)
         If data Is Nothing Then Return 1
         LongitudinalBars = data(0)
         TiesA = data(1)
