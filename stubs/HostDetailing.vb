@@ -42,6 +42,14 @@ Public Class HostDetailing
         Return item
     End Function
 
+    ''' <summary>
+    ''' A copy of a model array, as the host hands its arrays across COM, so that a client that writes
+    ''' into an array it got back does not change what later calls return.
+    ''' </summary>
+    Private Shared Function Copy(Of T)(ByVal items() As T) As T()
+        Return If(items Is Nothing, Nothing, CType(items.Clone(), T()))
+    End Function
+
     Private Shared Function Count(ByVal items As Array) As Integer
         Return If(items Is Nothing, 0, items.Length)
     End Function
@@ -103,10 +111,10 @@ Public Class HostDetailing
     Private Function BeamLineData(ByVal b As BeamLine, ByRef NumberOfObjects As Integer, ByRef ObjectUniqueNames() As String, ByRef NumberSpans As Integer, ByRef SpanLength() As Double, ByRef NumLongBars() As Integer, ByRef LongBarGUID() As String, ByRef LongBarDiameter() As Double, ByRef LongBarNotation() As String, ByRef LongBarStartDist() As Double, ByRef LongBarStartBend() As Integer, ByRef LongBarEndBend() As Integer, ByRef LongBarLength() As Double, ByRef LongBarNumLayers() As Integer, ByRef NumTieBars() As Integer, ByRef NumTieVertLegs() As Integer, ByRef TieBarGUID() As String, ByRef TieBarDiameter() As Double, ByRef TieBarNotation() As String, ByRef TieBarStartDist() As Double, ByRef TieBarSpacing() As Double, ByRef TieBarType() As Integer) As Integer
         If b Is Nothing Then Return 1
         NumberOfObjects = Count(b.ObjectUniqueNames)
-        ObjectUniqueNames = b.ObjectUniqueNames
+        ObjectUniqueNames = Copy(b.ObjectUniqueNames)
         NumberSpans = Count(b.SpanLength)
-        SpanLength = b.SpanLength
-        NumTieVertLegs = b.NumTieVertLegs
+        SpanLength = Copy(b.SpanLength)
+        NumTieVertLegs = Copy(b.NumTieVertLegs)
         BarsData(b, NumLongBars, LongBarGUID, LongBarDiameter, LongBarNotation, LongBarStartDist, LongBarStartBend, LongBarEndBend, LongBarLength, LongBarNumLayers, NumTieBars, TieBarGUID, TieBarDiameter, TieBarNotation, TieBarStartDist, TieBarSpacing, TieBarType)
         Return 0
     End Function
@@ -115,22 +123,22 @@ Public Class HostDetailing
     ''' The outputs that beam lines and column stacks share.
     ''' </summary>
     Private Shared Sub BarsData(ByVal d As DetailedBars, ByRef NumLongBars() As Integer, ByRef LongBarGUID() As String, ByRef LongBarDiameter() As Double, ByRef LongBarNotation() As String, ByRef LongBarStartDist() As Double, ByRef LongBarStartBend() As Integer, ByRef LongBarEndBend() As Integer, ByRef LongBarLength() As Double, ByRef LongBarNumLayers() As Integer, ByRef NumTieBars() As Integer, ByRef TieBarGUID() As String, ByRef TieBarDiameter() As Double, ByRef TieBarNotation() As String, ByRef TieBarStartDist() As Double, ByRef TieBarSpacing() As Double, ByRef TieBarType() As Integer)
-        NumLongBars = d.NumLongBars
-        LongBarGUID = d.LongBarGUID
-        LongBarDiameter = d.LongBarDiameter
-        LongBarNotation = d.LongBarNotation
-        LongBarStartDist = d.LongBarStartDist
-        LongBarStartBend = d.LongBarStartBend
-        LongBarEndBend = d.LongBarEndBend
-        LongBarLength = d.LongBarLength
-        LongBarNumLayers = d.LongBarNumLayers
-        NumTieBars = d.NumTieBars
-        TieBarGUID = d.TieBarGUID
-        TieBarDiameter = d.TieBarDiameter
-        TieBarNotation = d.TieBarNotation
-        TieBarStartDist = d.TieBarStartDist
-        TieBarSpacing = d.TieBarSpacing
-        TieBarType = d.TieBarType
+        NumLongBars = Copy(d.NumLongBars)
+        LongBarGUID = Copy(d.LongBarGUID)
+        LongBarDiameter = Copy(d.LongBarDiameter)
+        LongBarNotation = Copy(d.LongBarNotation)
+        LongBarStartDist = Copy(d.LongBarStartDist)
+        LongBarStartBend = Copy(d.LongBarStartBend)
+        LongBarEndBend = Copy(d.LongBarEndBend)
+        LongBarLength = Copy(d.LongBarLength)
+        LongBarNumLayers = Copy(d.LongBarNumLayers)
+        NumTieBars = Copy(d.NumTieBars)
+        TieBarGUID = Copy(d.TieBarGUID)
+        TieBarDiameter = Copy(d.TieBarDiameter)
+        TieBarNotation = Copy(d.TieBarNotation)
+        TieBarStartDist = Copy(d.TieBarStartDist)
+        TieBarSpacing = Copy(d.TieBarSpacing)
+        TieBarType = Copy(d.TieBarType)
     End Sub
 
     Public Function GetSimilarBeamLines(ByVal BeamLineID As String, ByRef NumberSimilarBeams As Integer, ByRef NumberUniqueObjects() As Integer, ByRef ObjectUniqueNames() As String) As Integer Implements cDetailing.GetSimilarBeamLines
@@ -148,8 +156,8 @@ Public Class HostDetailing
     Private Shared Function Similar(ByVal d As DetailedBars, ByRef NumberSimilar As Integer, ByRef NumberUniqueObjects() As Integer, ByRef ObjectUniqueNames() As String) As Integer
         If d Is Nothing Then Return 1
         NumberSimilar = Count(d.SimilarNumberUniqueObjects)
-        NumberUniqueObjects = d.SimilarNumberUniqueObjects
-        ObjectUniqueNames = d.SimilarObjectUniqueNames
+        NumberUniqueObjects = Copy(d.SimilarNumberUniqueObjects)
+        ObjectUniqueNames = Copy(d.SimilarObjectUniqueNames)
         Return 0
     End Function
 
@@ -165,17 +173,17 @@ Public Class HostDetailing
     Public Function GetDetailedBeamLineGuidData(ByVal BeamLineID As String, ByVal SimilarFirstBeamUniqueID As String, ByRef LongitudinalABars() As String, ByRef LongitudinalBBars() As String, ByRef LongitudinalCBars() As String, ByRef LongitudinalDBars() As String, ByRef LongitudinalEBars() As String, ByRef LongitudinalFBars() As String, ByRef LongitudinalGBars() As String, ByRef LongitudinalHBars() As String, ByRef ZoneATies() As String, ByRef ZoneBTies() As String, ByRef ZoneCTies() As String) As Integer Implements cDetailing.GetDetailedBeamLineGuidData
         Dim data = GuidData(BeamLines, BeamLineID, SimilarFirstBeamUniqueID)
         If data Is Nothing Then Return 1
-        LongitudinalABars = data(0)
-        LongitudinalBBars = data(1)
-        LongitudinalCBars = data(2)
-        LongitudinalDBars = data(3)
-        LongitudinalEBars = data(4)
-        LongitudinalFBars = data(5)
-        LongitudinalGBars = data(6)
-        LongitudinalHBars = data(7)
-        ZoneATies = data(8)
-        ZoneBTies = data(9)
-        ZoneCTies = data(10)
+        LongitudinalABars = Copy(data(0))
+        LongitudinalBBars = Copy(data(1))
+        LongitudinalCBars = Copy(data(2))
+        LongitudinalDBars = Copy(data(3))
+        LongitudinalEBars = Copy(data(4))
+        LongitudinalFBars = Copy(data(5))
+        LongitudinalGBars = Copy(data(6))
+        LongitudinalHBars = Copy(data(7))
+        ZoneATies = Copy(data(8))
+        ZoneBTies = Copy(data(9))
+        ZoneCTies = Copy(data(10))
         Return 0
     End Function
 
@@ -198,26 +206,26 @@ Public Class HostDetailing
     Public Function GetDetailedColumnStackData_1(ByVal ColumnStackID As String, ByRef ObjectUniqueNames() As String, ByRef NumLongBarSets As Integer, ByRef NumLongBars() As Integer, ByRef LongBarGUID() As String, ByRef LongBarDiameter() As Double, ByRef LongBarNotation() As String, ByRef LongBarStartDist() As Double, ByRef LongBarStartBend() As Integer, ByRef LongBarEndBend() As Integer, ByRef LongBarLength() As Double, ByRef LongBarNumLayers() As Integer, ByRef NumTieZones As Integer, ByRef TieBarZones() As String, ByRef NumTieBars() As Integer, ByRef NumTieHorLegs() As Integer, ByRef NumTieVertLegs() As Integer, ByRef TieBarGUID() As String, ByRef TieBarDiameter() As Double, ByRef TieBarNotation() As String, ByRef TieBarStartDist() As Double, ByRef TieBarSpacing() As Double, ByRef TieBarType() As Integer) As Integer Implements cDetailing.GetDetailedColumnStackData_1
         Dim c = ColumnStack(ColumnStackID)
         If c Is Nothing Then Return 1
-        NumTieHorLegs = c.NumTieHorLegs
-        NumTieVertLegs = c.NumTieVertLegs
+        NumTieHorLegs = Copy(c.NumTieHorLegs)
+        NumTieVertLegs = Copy(c.NumTieVertLegs)
         Return ColumnStackData(c, ObjectUniqueNames, NumLongBarSets, NumLongBars, LongBarGUID, LongBarDiameter, LongBarNotation, LongBarStartDist, LongBarStartBend, LongBarEndBend, LongBarLength, LongBarNumLayers, NumTieZones, TieBarZones, NumTieBars, TieBarGUID, TieBarDiameter, TieBarNotation, TieBarStartDist, TieBarSpacing, TieBarType)
     End Function
 
     Public Function GetDetailedColumnStackData_2(ByVal ColumnStackID As String, ByRef ObjectUniqueNames() As String, ByRef NumLongBarSets As Integer, ByRef NumLongBars() As Integer, ByRef NumLongR2Bars() As Integer, ByRef NumLongR3Bars() As Integer, ByRef LongBarGUID() As String, ByRef LongBarDiameter() As Double, ByRef LongBarNotation() As String, ByRef LongBarStartDist() As Double, ByRef LongBarStartBend() As Integer, ByRef LongBarEndBend() As Integer, ByRef LongBarLength() As Double, ByRef LongBarNumLayers() As Integer, ByRef NumTieZones As Integer, ByRef TieBarZone() As String, ByRef NumTieBars() As Integer, ByRef NumTieR2Legs() As Integer, ByRef NumTieR3Legs() As Integer, ByRef TieBarGUID() As String, ByRef TieBarDiameter() As Double, ByRef TieBarNotation() As String, ByRef TieBarStartDist() As Double, ByRef TieBarSpacing() As Double, ByRef TieBarType() As Integer) As Integer Implements cDetailing.GetDetailedColumnStackData_2
         Dim c = ColumnStack(ColumnStackID)
         If c Is Nothing Then Return 1
-        NumLongR2Bars = c.NumLongR2Bars
-        NumLongR3Bars = c.NumLongR3Bars
-        NumTieR2Legs = c.NumTieR2Legs
-        NumTieR3Legs = c.NumTieR3Legs
+        NumLongR2Bars = Copy(c.NumLongR2Bars)
+        NumLongR3Bars = Copy(c.NumLongR3Bars)
+        NumTieR2Legs = Copy(c.NumTieR2Legs)
+        NumTieR3Legs = Copy(c.NumTieR3Legs)
         Return ColumnStackData(c, ObjectUniqueNames, NumLongBarSets, NumLongBars, LongBarGUID, LongBarDiameter, LongBarNotation, LongBarStartDist, LongBarStartBend, LongBarEndBend, LongBarLength, LongBarNumLayers, NumTieZones, TieBarZone, NumTieBars, TieBarGUID, TieBarDiameter, TieBarNotation, TieBarStartDist, TieBarSpacing, TieBarType)
     End Function
 
     Private Shared Function ColumnStackData(ByVal c As ColumnStack, ByRef ObjectUniqueNames() As String, ByRef NumLongBarSets As Integer, ByRef NumLongBars() As Integer, ByRef LongBarGUID() As String, ByRef LongBarDiameter() As Double, ByRef LongBarNotation() As String, ByRef LongBarStartDist() As Double, ByRef LongBarStartBend() As Integer, ByRef LongBarEndBend() As Integer, ByRef LongBarLength() As Double, ByRef LongBarNumLayers() As Integer, ByRef NumTieZones As Integer, ByRef TieBarZones() As String, ByRef NumTieBars() As Integer, ByRef TieBarGUID() As String, ByRef TieBarDiameter() As Double, ByRef TieBarNotation() As String, ByRef TieBarStartDist() As Double, ByRef TieBarSpacing() As Double, ByRef TieBarType() As Integer) As Integer
-        ObjectUniqueNames = c.ObjectUniqueNames
+        ObjectUniqueNames = Copy(c.ObjectUniqueNames)
         NumLongBarSets = Count(c.NumLongBars)
         NumTieZones = Count(c.TieBarZones)
-        TieBarZones = c.TieBarZones
+        TieBarZones = Copy(c.TieBarZones)
         BarsData(c, NumLongBars, LongBarGUID, LongBarDiameter, LongBarNotation, LongBarStartDist, LongBarStartBend, LongBarEndBend, LongBarLength, LongBarNumLayers, NumTieBars, TieBarGUID, TieBarDiameter, TieBarNotation, TieBarStartDist, TieBarSpacing, TieBarType)
         Return 0
     End Function
@@ -225,10 +233,10 @@ Public Class HostDetailing
     Public Function GetDetailedColumnStackGuidData(ByVal ColumnStackID As String, ByVal SimilarFirstColumnUniqueID As String, ByRef LongitudinalBars() As String, ByRef TiesA() As String, ByRef TiesB() As String, ByRef TiesC() As String) As Integer Implements cDetailing.GetDetailedColumnStackGuidData
         Dim data = GuidData(ColumnStacks, ColumnStackID, SimilarFirstColumnUniqueID)
         If data Is Nothing Then Return 1
-        LongitudinalBars = data(0)
-        TiesA = data(1)
-        TiesB = data(2)
-        TiesC = data(3)
+        LongitudinalBars = Copy(data(0))
+        TiesA = Copy(data(1))
+        TiesB = Copy(data(2))
+        TiesC = Copy(data(3))
         Return 0
     End Function
 
@@ -251,7 +259,7 @@ Public Class HostDetailing
         Dim s = Slab(SlabName)
         If s Is Nothing Then Return 1
         NumberSimilarSlabs = Count(s.SimilarSlabs)
-        Names = s.SimilarSlabs
+        Names = Copy(s.SimilarSlabs)
         Return 0
     End Function
 
@@ -276,26 +284,26 @@ Public Class HostDetailing
     Private Shared Function SlabBarData(ByVal bars As SlabBars, ByRef NumData As Integer, ByRef Names() As String, ByRef NumBars() As Integer, ByRef BarDiameter() As Double, ByRef BarNotation() As String, ByRef BarMaterial() As String, ByRef StartX() As Double, ByRef StartY() As Double, ByRef StartZ() As Double, ByRef EndX() As Double, ByRef EndY() As Double, ByRef EndZ() As Double, ByRef WidthLeft() As Double, ByRef WidthRight() As Double, ByRef OffsetFromTop() As Double, ByRef OffsetFromBot() As Double, ByRef StartBarBend() As Integer, ByRef EndBarBend() As Integer, ByRef GUIDs() As String, ByRef StripNames() As String, ByRef SpanNos() As Integer) As Integer
         If bars Is Nothing Then Return 1
         NumData = Count(bars.Names)
-        Names = bars.Names
-        NumBars = bars.NumBars
-        BarDiameter = bars.BarDiameter
-        BarNotation = bars.BarNotation
-        BarMaterial = bars.BarMaterial
-        StartX = bars.StartX
-        StartY = bars.StartY
-        StartZ = bars.StartZ
-        EndX = bars.EndX
-        EndY = bars.EndY
-        EndZ = bars.EndZ
-        WidthLeft = bars.WidthLeft
-        WidthRight = bars.WidthRight
-        OffsetFromTop = bars.OffsetFromTop
-        OffsetFromBot = bars.OffsetFromBot
-        StartBarBend = bars.StartBarBend
-        EndBarBend = bars.EndBarBend
-        GUIDs = bars.GUIDs
-        StripNames = bars.StripNames
-        SpanNos = bars.SpanNos
+        Names = Copy(bars.Names)
+        NumBars = Copy(bars.NumBars)
+        BarDiameter = Copy(bars.BarDiameter)
+        BarNotation = Copy(bars.BarNotation)
+        BarMaterial = Copy(bars.BarMaterial)
+        StartX = Copy(bars.StartX)
+        StartY = Copy(bars.StartY)
+        StartZ = Copy(bars.StartZ)
+        EndX = Copy(bars.EndX)
+        EndY = Copy(bars.EndY)
+        EndZ = Copy(bars.EndZ)
+        WidthLeft = Copy(bars.WidthLeft)
+        WidthRight = Copy(bars.WidthRight)
+        OffsetFromTop = Copy(bars.OffsetFromTop)
+        OffsetFromBot = Copy(bars.OffsetFromBot)
+        StartBarBend = Copy(bars.StartBarBend)
+        EndBarBend = Copy(bars.EndBarBend)
+        GUIDs = Copy(bars.GUIDs)
+        StripNames = Copy(bars.StripNames)
+        SpanNos = Copy(bars.SpanNos)
         Return 0
     End Function
 
@@ -454,7 +462,7 @@ Public Class HostDetailing
         NumberVerticalBars = d.VerticalBars.Count
         NumberHorizontalBars = d.TieBars.Count
         TotalAreaObjects = Count(d.AreaObjectNames)
-        AreaObjectNames = d.AreaObjectNames
+        AreaObjectNames = Copy(d.AreaObjectNames)
         Return 0
     End Function
 
@@ -544,7 +552,7 @@ Public Class HostDetailing
         NumberLongBars = s.LongBars.Count
         NumberStirrups = s.Stirrups.Count
         TotalAreaObjects = Count(s.AreaObjectNames)
-        AreaObjectNames = s.AreaObjectNames
+        AreaObjectNames = Copy(s.AreaObjectNames)
         Return 0
     End Function
 
@@ -553,9 +561,9 @@ Public Class HostDetailing
         If b Is Nothing Then Return 1
         SizeInfo(b.BarSize, BarSize_Dia, BarSize_Area, BarSize_Fy, BarSize_Notation)
         NumberPoints = Count(b.X)
-        X = b.X
-        Y = b.Y
-        Z = b.Z
+        X = Copy(b.X)
+        Y = Copy(b.Y)
+        Z = Copy(b.Z)
         StartType = b.StartType
         EndType = b.EndType
         Return 0
@@ -578,11 +586,11 @@ Public Class HostDetailing
         Dim r = Held(BeamLongRebars, Name)
         If r Is Nothing Then Return 1
         RebarSets(r, NumberRebarSets, BarSizeName, BarArea, Location, ClearCover, RebarSetGUID)
-        NumberBars = r.NumberBars
-        StartCoord1 = r.StartCoord1
-        BarLength = r.BarLength
-        BendingAngleStart = r.BendingAngleStart
-        BendingAngleEnd = r.BendingAngleEnd
+        NumberBars = Copy(r.NumberBars)
+        StartCoord1 = Copy(r.StartCoord1)
+        BarLength = Copy(r.BarLength)
+        BendingAngleStart = Copy(r.BendingAngleStart)
+        BendingAngleEnd = Copy(r.BendingAngleEnd)
         Return 0
     End Function
 
@@ -590,10 +598,10 @@ Public Class HostDetailing
         Dim r = Held(BeamTieRebars, Name)
         If r Is Nothing Then Return 1
         RebarSets(r, NumberRebarSets, BarSizeName, BarArea, Location, ClearCover, RebarSetGUID)
-        NumberLegs = r.NumberLegs
-        StartCoord1 = r.StartCoord1
-        Spacing = r.Spacing
-        Lengths = r.Lengths
+        NumberLegs = Copy(r.NumberLegs)
+        StartCoord1 = Copy(r.StartCoord1)
+        Spacing = Copy(r.Spacing)
+        Lengths = Copy(r.Lengths)
         Return 0
     End Function
 
@@ -601,9 +609,9 @@ Public Class HostDetailing
         Dim r = Held(ColumnLongRebars, Name)
         If r Is Nothing Then Return 1
         RebarSets(r, NumberRebarSets, BarSizeName, BarArea, Location, ClearCover, RebarSetGUID)
-        NumberCBars = r.NumberCBars
-        NumberR3Bars = r.NumberR3Bars
-        NumberR2Bars = r.NumberR2Bars
+        NumberCBars = Copy(r.NumberCBars)
+        NumberR3Bars = Copy(r.NumberR3Bars)
+        NumberR2Bars = Copy(r.NumberR2Bars)
         Return 0
     End Function
 
@@ -611,13 +619,13 @@ Public Class HostDetailing
         Dim r = Held(ColumnTieRebars, Name)
         If r Is Nothing Then Return 1
         RebarSets(r, NumberRebarSets, BarSizeName, BarArea, Location, ClearCover, RebarSetGUID)
-        Pattern = r.Pattern
-        ConfineType = r.ConfineType
-        NumberLegs2Dir = r.NumberLegs2Dir
-        NumberLegs3Dir = r.NumberLegs3Dir
-        StartCoord1 = r.StartCoord1
-        Spacing = r.Spacing
-        Heights = r.Heights
+        Pattern = Copy(r.Pattern)
+        ConfineType = Copy(r.ConfineType)
+        NumberLegs2Dir = Copy(r.NumberLegs2Dir)
+        NumberLegs3Dir = Copy(r.NumberLegs3Dir)
+        StartCoord1 = Copy(r.StartCoord1)
+        Spacing = Copy(r.Spacing)
+        Heights = Copy(r.Heights)
         Return 0
     End Function
 
@@ -626,11 +634,11 @@ Public Class HostDetailing
     ''' </summary>
     Private Shared Sub RebarSets(ByVal r As FrameRebar, ByRef NumberRebarSets As Integer, ByRef BarSizeName() As String, ByRef BarArea() As Double, ByRef Location() As String, ByRef ClearCover() As Double, ByRef RebarSetGUID() As String)
         NumberRebarSets = Count(r.BarSizeName)
-        BarSizeName = r.BarSizeName
-        BarArea = r.BarArea
-        Location = r.Location
-        ClearCover = r.ClearCover
-        RebarSetGUID = r.RebarSetGUID
+        BarSizeName = Copy(r.BarSizeName)
+        BarArea = Copy(r.BarArea)
+        Location = Copy(r.Location)
+        ClearCover = Copy(r.ClearCover)
+        RebarSetGUID = Copy(r.RebarSetGUID)
     End Sub
 
 End Class

@@ -101,6 +101,9 @@ Public Class JobTests
         Assert.Equal(("Top1", 12, "CSA1", 2), (names(0), num(0), strips(0), spanNos(0)))
         Assert.Equal(0, detailing.GetDetailedSlabBotBarData_1("S1", count, names, num, dia, notation, material, sx, sy, sz, ex, ey, ez, widthLeft, widthRight, offTop, offBot, startBend, endBend, guids, strips, spanNos))
         Assert.Equal(("Bot1", 20, 0.5, 0.75), (names(0), num(0), widthLeft(0), widthRight(0)))
+        widthLeft(0) *= 1000
+        Assert.Equal(0, detailing.GetDetailedSlabBotBarData_1("S1", count, names, num, dia, notation, material, sx, sy, sz, ex, ey, ez, widthLeft, widthRight, offTop, offBot, startBend, endBend, guids, strips, spanNos))
+        Assert.Equal(0.5, widthLeft(0))
 
         Assert.Equal(0, detailing.GetSimilarSlabs("S1", n, names))
         Assert.Equal({"S2", "S3"}, names)
