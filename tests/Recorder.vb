@@ -35,6 +35,6 @@ Public Class Recorder
     End Function
 
     Public Shared Function NewHost() As Recorder
-        Return CType(CObj(DispatchProxy.Create(Of cDetailing, Recorder)()), Recorder)
+        Return CType(DispatchProxy.Create(Of cDetailing, Recorder)(), Recorder)
     End Function
 End Class
